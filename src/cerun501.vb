@@ -54,6 +54,8 @@ Module cerun501
     End Sub
 
     Public Sub SendKeysEx(ByVal text)
+        ' Lets the window that has come to the front take over before it is typed into.
+        Application.DoEvents()
         SendKeys.SendWait(text)
     End Sub
 

@@ -47,6 +47,12 @@ Module Helpers
         Dim f As New OldPhone.Form1
         If width > 0 Then f.Width = width
         Answer(Box, Sub(b) Click(b, "OK"), Sub() f.Show())
+        ' The window manager puts the new window in front, where typed keys reach it.
+        f.Activate()
+        Dim until = Now.AddSeconds(5)
+        While Form.ActiveForm IsNot f AndAlso Now < until
+            Wait(50)
+        End While
         Return f
     End Function
 
