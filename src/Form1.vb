@@ -26,6 +26,7 @@ ShareReg()
 End Sub
 Sub initsprache()
 readsprache()
+If Share Then MenuItem7.Enabled = False
 ' Sprache 0 keeps the German designer texts; any other value switches to English.
 If Sprache = 0 Then Exit Sub
 MenuItem1.Text = "Exit"
@@ -37,7 +38,6 @@ MenuItem9.Text = "Call as DTMF tone"
 MenuItem10.Text = "internal"
 MenuItem11.Text = "external (SPK)"
 MenuItem12.Text = "Help"
-If Share Then MenuItem7.Enabled = False
 End Sub
 
 Sub display()
@@ -51,6 +51,7 @@ PictureBox1.Width = Me.Width
 PictureBox1.Height = Me.Width
 PictureBox1.Top = Me.Height - PictureBox1.Height
 PictureBox1.SizeMode = PictureBoxSizeMode.StretchImage
+vga = Me.Width >= 480
 TextBox1.ScrollToCaret()
 
 End Sub
@@ -318,7 +319,7 @@ Private Sub MenuItem4_Click(ByVal sender As System.Object, ByVal e As System.Eve
 On Error Resume Next
 Dim frm2 As New Form2
 frm2.ShowDialog()
-If ani = True And img(1).Width <= 0 Then
+If ani = True And img(2).Width <= 0 Then
 Call loadpic()
 End If
 

@@ -46,7 +46,7 @@ Module Helpers
         Threading.Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo(language)
         Dim f As New OldPhone.Form1
         If width > 0 Then f.Width = width
-        Answer(Box, Sub(b) Click(b, "OK"), Sub() f.Show())
+        Answer(Of Form)(Sub(b) Click(b, "OK"), Sub() f.Show(), Box)
         ' The window manager puts the new window in front, where typed keys reach it.
         f.Activate()
         Dim until = Now.AddSeconds(5)
@@ -56,21 +56,21 @@ Module Helpers
         Return f
     End Function
 
-    ' Runs act; while it runs, the first window of the named type that opens is handed to handle.
-    Sub Answer(ByVal type As String, ByVal handle As Action(Of Form), ByVal act As Action)
+    ' Runs act; while it runs, the first window of type T (or of the named type) that opens is handed to handle.
+    Sub Answer(Of T As Form)(ByVal handle As Action(Of T), ByVal act As Action, Optional ByVal type As String = Nothing)
         Dim done = False
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each frm In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If Not done AndAlso frm.GetType().Name = type AndAlso frm.Visible Then
-                                       done = True
-                                       handle(frm)
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   For Each frm In Application.OpenForms.Cast(Of Form)().ToList()
+                                       If Not done AndAlso frm.GetType().Name = If(type, GetType(T).Name) AndAlso frm.Visible Then
+                                           done = True
+                                           handle(DirectCast(frm, T))
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
         act()
-        t.Dispose()
+        timer.Dispose()
     End Sub
 
     ' Keeps the message and title of a message box, then clicks its button with the given text.
@@ -82,7 +82,7 @@ Module Helpers
     ' What a message box says while act runs, answered with the given button.
     Function Says(ByVal button As String, ByVal act As Action) As String
         Told = ""
-        Answer(Box, Sub(b) Click(b, button), act)
+        Answer(Of Form)(Sub(b) Click(b, button), act, Box)
         Return Told
     End Function
 

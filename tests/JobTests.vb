@@ -1,3 +1,4 @@
+Imports Microsoft.Win32
 Imports Microsoft.WindowsCE.Forms
 
 Public Class JobTests
@@ -12,6 +13,12 @@ Public Class JobTests
                  Assert.Equal("Menu", f.MenuItem2.Text)
                  Assert.False(f.MenuItem7.Enabled)
                  Assert.Equal(ScreenOrientation.Angle0, SystemSettings.ScreenOrientation)
+                 f.Close()
+                 f = Start("de")
+                 Assert.Contains("Shareware", Told)
+                 Assert.Equal("Beenden", f.MenuItem1.Text)
+                 Assert.Equal("Menü", f.MenuItem2.Text)
+                 Assert.False(f.MenuItem7.Enabled)
              End Sub)
     End Sub
 
@@ -104,6 +111,135 @@ Public Class JobTests
                  Assert.Equal("", Output(Sub() Says("No", Sub() f.MenuItem11.PerformClick())))
                  Dim tones = Output(Sub() Says("Yes", Sub() f.MenuItem11.PerformClick()))
                  Assert.Equal("0 0 4 9 10 11 12 13", tones.Replace("DTMFDial ", "").Trim().Replace(vbLf, " "))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SettingsAreShownKeptByOkOrClosingAndDroppedByCancel()
+        OnUi(Sub()
+                 Dim f = Start()
+                 Dim shown = ""
+                 Answer(Of OldPhone.Form2)(Sub(s)
+                                               shown = String.Join(" ", s.CheckBox1.Checked, s.CheckBox2.Checked, s.CheckBox3.Checked, s.CheckBox4.Checked, s.TextBox1.Text)
+                                               s.CheckBox3.Checked = True
+                                               s.TextBox1.Text = "5"
+                                               s.MenuItem2.PerformClick()
+                                           End Sub, Sub() f.MenuItem4.PerformClick())
+                 Assert.Equal("True True False False 10", shown)
+                 Answer(Of OldPhone.Form2)(Sub(s)
+                                               s.CheckBox4.Checked = True
+                                               s.Close()
+                                           End Sub, Sub() f.MenuItem4.PerformClick())
+                 Answer(Of OldPhone.Form2)(Sub(s)
+                                               s.CheckBox3.Checked = False
+                                               s.MenuItem1.PerformClick()
+                                           End Sub, Sub() f.MenuItem4.PerformClick())
+                 f.Close()
+                 Start(keep:=True)
+                 Assert.True(OldPhone.cerun501.zur)
+                 Assert.True(OldPhone.cerun501.bes)
+                 Assert.Equal("5", OldPhone.cerun501.txx)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AnimationSwitchedOnInSettingsLoadsTheMissingFrames()
+        OnUi(Sub()
+                 Start().Close()
+                 OldPhone.cerun501.ani = False
+                 OldPhone.cerun501.speichern()
+                 Dim f = Start(keep:=True)
+                 Assert.Null(f.img(2))
+                 Answer(Of OldPhone.Form2)(Sub(s)
+                                               s.CheckBox1.Checked = True
+                                               s.MenuItem2.PerformClick()
+                                           End Sub, Sub() f.MenuItem4.PerformClick())
+                 Assert.Equal("1 2 3 4 4 3 2 1", Frames(f, Sub() Dial(f, 195, 121)))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RingtonesShowsCopiesPlaysAcceptsAndRestores()
+        OnUi(Sub()
+                 Start()
+                 IO.Directory.CreateDirectory("/windows/rings")
+                 For Each old In IO.Directory.GetFiles("/windows/rings", "oldphone0*.mp3")
+                     IO.File.Delete(old)
+                 Next
+                 IO.File.Copy(OldPhone.cerun501.Pfad & "ratter.wav", "/windows/rings/classic.wav", True)
+                 Registry.CurrentUser.CreateSubKey("ControlPanel\Sounds\RingTone0").SetValue("Sound", "\windows\rings\classic.wav")
+                 Dim r As New OldPhone.Form3
+                 r.Show()
+                 Assert.Equal("\windows\rings\classic.wav", r.Label2.Text)
+                 Assert.Equal(6, IO.Directory.GetFiles("/windows/rings", "oldphone0*.mp3").Length)
+                 Assert.Equal(6, r.ComboBox1.Items.Count)
+                 r.Button1.PerformClick()
+                 r.ComboBox1.SelectedIndex = 2
+                 Assert.Contains("plays \windows\rings\OldPhone03.mp3", Output(Sub() r.Button4.PerformClick()))
+                 r.Button2.PerformClick()
+                 Assert.Equal("\windows\rings\OldPhone03.mp3", r.Label2.Text)
+                 r.Button3.PerformClick()
+                 Assert.Equal("\windows\rings\classic.wav", Registry.CurrentUser.OpenSubKey("ControlPanel\Sounds\RingTone0").GetValue("Sound"))
+                 Assert.Contains("Creative Commons", Says("OK", Sub() r.MenuItem1.PerformClick()))
+                 r.MenuItem2.PerformClick()
+                 Assert.False(r.Visible)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub HelpShowsFourExplainingButtonsForThirtySeconds()
+        OnUi(Sub()
+                 Dim f = Start()
+                 f.MenuItem12.PerformClick()
+                 Assert.True(f.Button2.Visible And f.Button3.Visible And f.Button4.Visible And f.Button5.Visible)
+                 Assert.Equal("Enter the number... | Help...", Says("OK", Sub() f.Button2.PerformClick()))
+                 Assert.StartsWith("Dial plate", Says("OK", Sub() f.Button5.PerformClick()))
+                 Assert.StartsWith("Call |", Says("OK", Sub() f.Button3.PerformClick()))
+                 Assert.StartsWith("Call and Speaker", Says("OK", Sub() f.Button4.PerformClick()))
+                 Assert.Equal(30000, f.Timer3.Interval)
+                 f.Timer3.Interval = 100
+                 Wait(300)
+                 Assert.False(f.Button2.Visible Or f.Button3.Visible Or f.Button4.Visible Or f.Button5.Visible)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub InfoShowsNameAndVersion()
+        OnUi(Sub()
+                 Dim f = Start()
+                 Dim text = Says("OK", Sub() f.MenuItem6.PerformClick())
+                 Assert.Contains("Old Phone", text)
+                 Assert.Contains("1.2", text)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExitKeepsTheNumberForTheNextStart()
+        OnUi(Sub()
+                 Dim f = Start()
+                 f.TextBox1.Text = "0301234"
+                 f.MenuItem1.PerformClick()
+                 Assert.True(f.IsDisposed)
+                 Assert.Equal("0301234", Start(keep:=True).TextBox1.Text)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheScreenIsTurnedBackToPortrait()
+        OnUi(Sub()
+                 Start()
+                 SystemSettings.ScreenOrientation = ScreenOrientation.Angle270
+                 Wait(1500)
+                 Assert.Equal(ScreenOrientation.Angle0, SystemSettings.ScreenOrientation)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AVgaScreenDoublesTheDial()
+        OnUi(Sub()
+                 Dim f = Start(width:=480)
+                 Dial(f, 390, 242)
+                 Assert.Equal("1", f.TextBox1.Text)
              End Sub)
     End Sub
 End Class
