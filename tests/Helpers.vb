@@ -1,4 +1,3 @@
-Imports System.Runtime.InteropServices
 Imports Microsoft.Win32
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
