@@ -147,7 +147,7 @@ If _
 (e.X > n_x(x) - bn) And _
 (e.X < n_x(x) + bn) And _
 (e.Y > n_y(x) - bn) And _
-(e.Y < n_y(x) + bn) Then
+(e.Y < n_y(x) + bn) And xnr = -1 Then
 xnr = x
 Exit For
 End If
@@ -157,7 +157,7 @@ If _
 (e.X > n_x(x) - bn2) And _
 (e.X < n_x(x) + bn2) And _
 (e.Y > n_y(x) - bn2) And _
-(e.Y < n_y(x) + bn2) Then
+(e.Y < n_y(x) + bn2) And xnr = -1 Then
 xnr = x
 Exit For
 End If

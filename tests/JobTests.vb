@@ -31,7 +31,9 @@ Public Class JobTests
                  Dial(f, 139, 152)
                  Dial(f, 5, 5)
                  Assert.EndsWith("22 22 21 20 1", Frames(f, Sub() Dial(f, 118, 193)))
-                 Assert.Equal("1#*0", f.TextBox1.Text)
+                 ' The 8 overlaps the call area at its lower left; the digit wins and no call starts.
+                 Assert.Equal("", Output(Sub() Dial(f, 50, 165)))
+                 Assert.Equal("1#*08", f.TextBox1.Text)
              End Sub)
     End Sub
 
