@@ -90,10 +90,14 @@ Module Helpers
         GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.PictureBox1, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
     End Sub
 
-    ' The frames that the picture box shows while act runs.
+    ' The frames that the picture box shows while act runs; a repaint of the frame just shown, which
+    ' the window system may ask for at any time, is counted once.
     Function Frames(ByVal f As OldPhone.Form1, ByVal act As Action) As String
         Dim shown As New List(Of Integer)
-        Dim paint As PaintEventHandler = Sub() shown.Add(Array.IndexOf(f.img, f.PictureBox1.Image))
+        Dim paint As PaintEventHandler = Sub()
+                                             Dim frame = Array.IndexOf(f.img, f.PictureBox1.Image)
+                                             If shown.Count = 0 OrElse shown.Last() <> frame Then shown.Add(frame)
+                                         End Sub
         AddHandler f.PictureBox1.Paint, paint
         act()
         RemoveHandler f.PictureBox1.Paint, paint

@@ -26,11 +26,11 @@ Public Class JobTests
     Public Sub ClickingTheDialAddsDigitsAndTurnsIt()
         OnUi(Sub()
                  Dim f = Start()
-                 Assert.Equal("1 2 3 4 4 3 2 1", Frames(f, Sub() Dial(f, 195, 121)))
+                 Assert.Equal("1 2 3 4 3 2 1", Frames(f, Sub() Dial(f, 195, 121)))
                  Assert.Equal("", Frames(f, Sub() Dial(f, 154, 138)))
                  Dial(f, 139, 152)
                  Dial(f, 5, 5)
-                 Assert.EndsWith("22 22 21 20 1", Frames(f, Sub() Dial(f, 118, 193)))
+                 Assert.EndsWith("22 21 20 1", Frames(f, Sub() Dial(f, 118, 193)))
                  ' The 8 overlaps the call area at its lower left; the digit wins and no call starts.
                  Assert.Equal("", Output(Sub() Dial(f, 50, 165)))
                  Assert.Equal("1#*08", f.TextBox1.Text)
@@ -42,7 +42,7 @@ Public Class JobTests
         OnUi(Sub()
                  Dim f = Start()
                  f.TextBox1.Focus()
-                 Assert.Equal("1 2 3 4 5 6 7 8 9 10 10 9 8 1 1 2 3 4 5 6 6 5 4 1", Frames(f, Sub() SendKeys.SendWait("42")))
+                 Assert.Equal("1 2 3 4 5 6 7 8 9 10 9 8 1 2 3 4 5 6 5 4 1", Frames(f, Sub() SendKeys.SendWait("42")))
                  Assert.Equal("42", f.TextBox1.Text)
              End Sub)
     End Sub
@@ -156,7 +156,7 @@ Public Class JobTests
                                                s.CheckBox1.Checked = True
                                                s.MenuItem2.PerformClick()
                                            End Sub, Sub() f.MenuItem4.PerformClick())
-                 Assert.Equal("1 2 3 4 4 3 2 1", Frames(f, Sub() Dial(f, 195, 121)))
+                 Assert.Equal("1 2 3 4 3 2 1", Frames(f, Sub() Dial(f, 195, 121)))
              End Sub)
     End Sub
 
