@@ -11,14 +11,13 @@ Module calling
       nr = Replace(nr, "#", "")
       Dim x
       If cerun501.Sprache = 0 Then
-         x = MsgBox("Möchten Sie diese Nummer: " & nr & " als DTMF Ton intern wählen?", 36, "DTMF Wahl...")
+         x = MsgBox("Möchten Sie diese Nummer: " & nr & " als DTMF Ton intern wählen?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "DTMF Wahl...")
       End If
       If cerun501.Sprache = 1 Then
-         x = MsgBox("Would you like dial internal this number: " & nr & " as DTMF Tone?", 36, "DTMF Call...")
+         x = MsgBox("Would you like dial internal this number: " & nr & " as DTMF Tone?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "DTMF Call...")
       End If
-      ' 36 asks Yes/No with a question icon, and 7 means No. If Sprache is neither 0 nor 1, no box
-      ' appears, so the number is dialled unasked.
-      If x = 7 Then
+      ' If Sprache is neither 0 nor 1, no box appears, so the number is dialled unasked.
+      If x = MsgBoxResult.No Then
          Exit Sub
       Else
          Shellx("cprog.exe", "")
@@ -30,12 +29,12 @@ Module calling
       Dim delay
       Dim x
       If cerun501.Sprache = 0 Then
-         x = MsgBox("Möchten Sie diese Nummer: " & nr & " als DTMF Ton über Lautsprecher wählen?", 36, "DTMF Wahl...")
+         x = MsgBox("Möchten Sie diese Nummer: " & nr & " als DTMF Ton über Lautsprecher wählen?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "DTMF Wahl...")
       End If
       If cerun501.Sprache = 1 Then
-         x = MsgBox("Would you like dial this number: " & nr & " as DTMF Tone via speaker?", 36, "DTMF Call...")
+         x = MsgBox("Would you like dial this number: " & nr & " as DTMF Tone via speaker?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "DTMF Call...")
       End If
-      If x = 7 Then
+      If x = MsgBoxResult.No Then
          Exit Sub
       Else
          nr = Replace(nr, "(", "")
