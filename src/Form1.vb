@@ -336,8 +336,6 @@ End Sub
 
 Private Sub MenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 Me.Refresh
-Dim x = 20
-Dim y = 20
 Call movebutton(Button2, 20, 20)
 Call movebutton(Button3, 100, 50)
 Call movebutton(Button4, 25, 200)

@@ -155,10 +155,8 @@ Public Class Form3
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         On Error Resume Next
         Dim key As Microsoft.Win32.RegistryKey
-        Dim reg As String
 
         key = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("ControlPanel\Sounds\RingTone0", True)
-        reg = Pfad & ComboBox1.Text
 
         ' This restores the saved original, not the combo selection.
         key.SetValue("Sound", kli)
