@@ -370,18 +370,12 @@ Next
 End Sub
 
 Private Sub MenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem10.Click
-Dim txx
-
-txx = TextBox1.Text
-dtmf_intern(txx)
+dtmf_intern(TextBox1.Text)
 
 End Sub
 
 Private Sub MenuItem11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem11.Click
-Dim txx
-
-txx = TextBox1.Text
-dtmf_extern(txx)
+dtmf_extern(TextBox1.Text)
 
 End Sub
 
